@@ -1,0 +1,5 @@
+''' <summary>
+''' The BatchLocation element of an ItemLocation; with BinLocation present too, it sets QtyCheck.
+''' </summary>
+Public Class BatchLocation
+End Class
